@@ -66,7 +66,7 @@ Public Class TreeViewTests
     End Sub
 
     ''' <summary>
-    ''' 以节点自身的边界绘制，返回画布
+    ''' 在给定边界处绘制节点，返回画布
     ''' </summary>
     Private Function Draw(ByVal node As TreeNode, ByVal bounds As Rectangle) As Bitmap
         Dim canvas As New Bitmap(treeView.Width, treeView.Height)
@@ -89,6 +89,7 @@ Public Class TreeViewTests
 
     <Fact>
     Public Sub DrawNodeMarksBlueNodeWithSquareAndBlueText()
+        ' 控件建立句柄后节点才有边界
         Dim handle = treeView.Handle
         Dim bounds As Rectangle = root.Bounds
         Dim square As New Rectangle(bounds.X - 11, bounds.Y + 2, 9, 9)
@@ -109,11 +110,9 @@ Public Class TreeViewTests
 
     <Fact>
     Public Sub DrawNodeSkipsNodeNotRightOfZero()
-        Dim handle = treeView.Handle
         root.ForeColor = Color.Blue
-        Dim bounds As New Rectangle(0, root.Bounds.Y, root.Bounds.Width, root.Bounds.Height)
 
-        Dim canvas = Draw(root, bounds)
+        Dim canvas = Draw(root, New Rectangle(0, 0, 60, 16))
 
         Assert.Empty(Pixels(canvas, New Rectangle(Point.Empty, canvas.Size)))
     End Sub
