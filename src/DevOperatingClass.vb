@@ -149,10 +149,11 @@ Public Class DevOperatingClass
     ''' </summary>
     ''' <remarks></remarks>
     Public Shared Sub TreeViewAfterCheck(ByVal e As TreeViewEventArgs)
-        ' Only mouse clicks cascade. The Checked assignments made below raise AfterCheck again
-        ' with a non-mouse Action, and this test keeps those from cascading a second time.
-        If e.Action = TreeViewAction.ByMouse Then
-            ' Black clears the blue partial marker on the clicked node.
+        ' Only mouse clicks and key presses cascade. The Checked assignments made below raise
+        ' AfterCheck again with an Unknown Action, and this test keeps those from cascading a
+        ' second time.
+        If e.Action = TreeViewAction.ByMouse OrElse e.Action = TreeViewAction.ByKeyboard Then
+            ' Black clears the blue partial marker on the toggled node.
             e.Node.ForeColor = Color.Black
             '更新子节点
             UpdateChildNodes(e.Node)
@@ -454,6 +455,7 @@ Public Class DevOperatingClass
         ' Width - 1 and Height - 1 keep the 1 px border inside the control. For example, a 200x100
         ' grid is outlined from (0, 0) to (199, 99).
         e.Graphics.DrawRectangle(p, New Rectangle(0, 0, control.Width - 1, control.Height - 1))
+        p.Dispose()
     End Sub
 
 #End Region

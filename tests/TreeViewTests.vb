@@ -14,13 +14,13 @@ Public Class TreeViewTests
         AddHandler treeView.AfterCheck, Sub(sender, e) DevOperatingClass.TreeViewAfterCheck(e)
     End Sub
 
-    Private Sub Click(ByVal node As TreeNode)
+    Private Sub Click(ByVal node As TreeNode, Optional ByVal action As TreeViewAction = TreeViewAction.ByMouse)
         node.Checked = Not node.Checked
-        DevOperatingClass.TreeViewAfterCheck(New TreeViewEventArgs(node, TreeViewAction.ByMouse))
+        DevOperatingClass.TreeViewAfterCheck(New TreeViewEventArgs(node, action))
     End Sub
 
     <Fact>
-    Public Sub MouseCheckCascadesAndMarksPartialParentsBlue()
+    Public Sub MouseOrKeyCheckCascadesAndMarksPartialParentsBlue()
         Click(a1)
 
         Assert.False(a.Checked)
@@ -39,12 +39,18 @@ Public Class TreeViewTests
 
         Assert.True(root.Checked)
         Assert.Equal(Color.Black, root.ForeColor)
+
+        ' 空格键切换与鼠标点击相同
+        Click(a, TreeViewAction.ByKeyboard)
+
+        Assert.False(a1.Checked)
+        Assert.Equal(Color.Blue, root.ForeColor)
     End Sub
 
     <Fact>
-    Public Sub AfterCheckNotByMouseChangesNothing()
+    Public Sub AfterCheckFromCodeChangesNothing()
         a1.Checked = True
-        DevOperatingClass.TreeViewAfterCheck(New TreeViewEventArgs(a1, TreeViewAction.ByKeyboard))
+        DevOperatingClass.TreeViewAfterCheck(New TreeViewEventArgs(a1, TreeViewAction.Unknown))
 
         Assert.False(a2.Checked)
         Assert.False(a.Checked)
