@@ -346,11 +346,11 @@ Public Class DevOperatingClass
         GridView1.Appearance.SelectedRow.Options.UseBackColor = True
         ' A light gray of 206, 206, 206 is used for grid lines and borders in every style set up
         ' here.
-        GridView1.Appearance.HorzLine.BackColor = System.Drawing.Color.FromArgb(CType(CType(206, Byte), Integer), CType(CType(206, Byte), Integer), CType(CType(206, Byte), Integer))
+        GridView1.Appearance.HorzLine.BackColor = System.Drawing.Color.FromArgb(206, 206, 206)
         GridView1.Appearance.HorzLine.Options.UseBackColor = True
         GridView1.Appearance.SelectedRow.BackColor = System.Drawing.SystemColors.Highlight
         GridView1.Appearance.SelectedRow.Options.UseBackColor = True
-        GridView1.Appearance.VertLine.BackColor = System.Drawing.Color.FromArgb(CType(CType(206, Byte), Integer), CType(CType(206, Byte), Integer), CType(CType(206, Byte), Integer))
+        GridView1.Appearance.VertLine.BackColor = System.Drawing.Color.FromArgb(206, 206, 206)
         GridView1.Appearance.VertLine.Options.UseBackColor = True
         GridView1.OptionsCustomization.AllowColumnMoving = False
         GridView1.OptionsCustomization.AllowFilter = False
@@ -379,11 +379,11 @@ Public Class DevOperatingClass
         GridView1.Appearance.FocusedCell.Options.UseBackColor = True
         GridView1.Appearance.SelectedRow.BackColor = System.Drawing.SystemColors.Highlight
         GridView1.Appearance.SelectedRow.Options.UseBackColor = True
-        GridView1.Appearance.HorzLine.BackColor = System.Drawing.Color.FromArgb(CType(CType(206, Byte), Integer), CType(CType(206, Byte), Integer), CType(CType(206, Byte), Integer))
+        GridView1.Appearance.HorzLine.BackColor = System.Drawing.Color.FromArgb(206, 206, 206)
         GridView1.Appearance.HorzLine.Options.UseBackColor = True
         GridView1.Appearance.SelectedRow.BackColor = System.Drawing.SystemColors.Highlight
         GridView1.Appearance.SelectedRow.Options.UseBackColor = True
-        GridView1.Appearance.VertLine.BackColor = System.Drawing.Color.FromArgb(CType(CType(206, Byte), Integer), CType(CType(206, Byte), Integer), CType(CType(206, Byte), Integer))
+        GridView1.Appearance.VertLine.BackColor = System.Drawing.Color.FromArgb(206, 206, 206)
         GridView1.Appearance.VertLine.Options.UseBackColor = True
         GridView1.OptionsCustomization.AllowColumnMoving = False
         GridView1.OptionsCustomization.AllowFilter = False
@@ -436,7 +436,7 @@ Public Class DevOperatingClass
         ' text, which wraps.
         GridView.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         GridView.DefaultCellStyle = DataGridViewCellStyle2
-        GridView.GridColor = System.Drawing.Color.FromArgb(CType(CType(206, Byte), Integer), CType(CType(206, Byte), Integer), CType(CType(206, Byte), Integer))
+        GridView.GridColor = System.Drawing.Color.FromArgb(206, 206, 206)
         ' Row headers are hidden, so the width below only matters if they are shown again.
         GridView.RowHeadersVisible = False
         GridView.RowHeadersWidth = 22
@@ -469,15 +469,15 @@ Public Class DevOperatingClass
     ''' <remarks></remarks>
     Public Shared Sub SetVGridControlAppearance(ByRef VGridControl1 As DevExpress.XtraVerticalGrid.VGridControl)
         VGridControl1.OptionsBehavior.ResizeRowHeaders = False
-        VGridControl1.Appearance.BandBorder.BackColor = System.Drawing.Color.FromArgb(CType(CType(206, Byte), Integer), CType(CType(206, Byte), Integer), CType(CType(206, Byte), Integer))
+        VGridControl1.Appearance.BandBorder.BackColor = System.Drawing.Color.FromArgb(206, 206, 206)
         VGridControl1.Appearance.BandBorder.Options.UseBackColor = True
         VGridControl1.Appearance.Category.BackColor = System.Drawing.Color.Gainsboro
         VGridControl1.Appearance.Category.Options.UseBackColor = True
         VGridControl1.Appearance.FocusedRow.BackColor = System.Drawing.SystemColors.Highlight
         VGridControl1.Appearance.FocusedRow.Options.UseBackColor = True
-        VGridControl1.Appearance.HorzLine.BackColor = System.Drawing.Color.FromArgb(CType(CType(206, Byte), Integer), CType(CType(206, Byte), Integer), CType(CType(206, Byte), Integer))
+        VGridControl1.Appearance.HorzLine.BackColor = System.Drawing.Color.FromArgb(206, 206, 206)
         VGridControl1.Appearance.HorzLine.Options.UseBackColor = True
-        VGridControl1.Appearance.VertLine.BackColor = System.Drawing.Color.FromArgb(CType(CType(206, Byte), Integer), CType(CType(206, Byte), Integer), CType(CType(206, Byte), Integer))
+        VGridControl1.Appearance.VertLine.BackColor = System.Drawing.Color.FromArgb(206, 206, 206)
         VGridControl1.Appearance.VertLine.Options.UseBackColor = True
         VGridControl1.Appearance.PressedRow.Options.UseBackColor = True
         VGridControl1.Appearance.PressedRow.Options.UseBorderColor = True
@@ -485,7 +485,7 @@ Public Class DevOperatingClass
         VGridControl1.Appearance.PressedRow.Options.UseForeColor = True
         VGridControl1.Appearance.PressedRow.Options.UseImage = True
         VGridControl1.Appearance.PressedRow.Options.UseTextOptions = True
-        VGridControl1.Appearance.RowHeaderPanel.BackColor = System.Drawing.Color.FromArgb(CType(CType(240, Byte), Integer), CType(CType(240, Byte), Integer), CType(CType(240, Byte), Integer))
+        VGridControl1.Appearance.RowHeaderPanel.BackColor = System.Drawing.Color.FromArgb(240, 240, 240)
         VGridControl1.Appearance.RowHeaderPanel.Options.UseBackColor = True
         VGridControl1.Appearance.HideSelectionRow.BackColor = System.Drawing.SystemColors.Highlight
         VGridControl1.Appearance.HideSelectionRow.Options.UseBackColor = True
