@@ -275,8 +275,6 @@ Public Class DevOperatingClass
             Return
         End If
 
-        Dim tb As TreeView = DirectCast(sender, TreeView)
-
         Dim brush As Brush = Brushes.Black
 
         '将文本颜色为蓝色的行前面添加蓝色圆点
@@ -411,7 +409,6 @@ Public Class DevOperatingClass
     Public Shared Sub SetDataGridView(ByRef GridView As DataGridView)
         Dim DataGridViewCellStyle1 As New DataGridViewCellStyle
         Dim DataGridViewCellStyle2 As New DataGridViewCellStyle
-        Dim DataGridViewCellStyle3 As New DataGridViewCellStyle
 
         '表头样式
         DataGridViewCellStyle1.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
