@@ -35,9 +35,9 @@ Public Class DevOperatingClass
         If node.Nodes.Count > 0 AndAlso node.CheckState <> CheckState.Unchecked Then
 
             ' An indeterminate node without children fails both tests and adds nothing.
-            For Each e As TreeListNode In node.Nodes
+            For Each child As TreeListNode In node.Nodes
                 '调用自身，递归遍历子节点
-                GetCheckNode(e, listNode)
+                GetCheckNode(child, listNode)
             Next
         End If
     End Sub
@@ -69,21 +69,18 @@ Public Class DevOperatingClass
 
         '检查父节点是否为空
         If node.ParentNode IsNot Nothing Then
-            ' b stays True only if every child of the parent, this node included, has exactly the
-            ' check state.
-            Dim b As Boolean = True
-            Dim GrandChildrenCheckState As CheckState = CheckState.Unchecked
+            ' allMatch stays True only if every child of the parent, this node included, has
+            ' exactly the check state.
+            Dim allMatch As Boolean = True
             For i As Integer = 0 To node.ParentNode.Nodes.Count - 1
-                GrandChildrenCheckState = node.ParentNode.Nodes(i).CheckState
-
                 '若子节点中出现不同的选中状态，则设置为不确定；若全部相同，则设置为相应的状态。
-                If (Not check.Equals(GrandChildrenCheckState)) Then
-                    b = False
+                If (Not check.Equals(node.ParentNode.Nodes(i).CheckState)) Then
+                    allMatch = False
                     Exit For
                 End If
             Next
 
-            If (Not b) Then
+            If (Not allMatch) Then
                 ' One differing sibling is enough. For example, siblings Checked and Unchecked
                 ' with check = Checked give an Indeterminate parent.
                 node.ParentNode.CheckState = CheckState.Indeterminate
@@ -322,8 +319,8 @@ Public Class DevOperatingClass
         End If
 
         If node.Nodes.Count > 0 Then
-            For Each node1 As TreeNode In node.Nodes
-                SetTreeNodeCheckBoxState(node1, state)
+            For Each child As TreeNode In node.Nodes
+                SetTreeNodeCheckBoxState(child, state)
             Next
         End If
     End Sub
